@@ -3,14 +3,6 @@ Public Class BatchTests
 
     Private ReadOnly byLevel As String = New MicroStationDGN.Application().ByLevelColor().ToString()
 
-    Private Sub SetNewColor(ByVal row As Integer, ByVal value As String)
-        form.dgColor.Item("dgiNewNumber", row).Value = value
-    End Sub
-
-    Private Function Lines(ByVal filePath As String) As String()
-        Return File.ReadAllLines(filePath)
-    End Function
-
     <Fact>
     Public Sub ExecuteRecolorsEachCheckedFileInGridOrder()
         Dim a As String = MakeFile("a.dgn", "1", "2", "5", byLevel, "9")
@@ -24,9 +16,9 @@ Public Class BatchTests
         SetNewColor(5 + 2, "bylevel")
         form.btnExecute.PerformClick()
 
-        Assert.Equal({"3", "3", byLevel, "7", "9"}, Lines(a))
-        Assert.Equal({"3"}, Lines(b))
-        Assert.Equal({"1"}, Lines(c))
+        Assert.Equal({"3", "3", byLevel, "7", "9"}, File.ReadAllLines(a))
+        Assert.Equal({"3"}, File.ReadAllLines(b))
+        Assert.Equal({"1"}, File.ReadAllLines(c))
         Assert.Equal("BYLEVEL", NewColor(5 + 2))
         Assert.Equal({"○", "○", Nothing}, From row As DataGridViewRow In form.dgFile.Rows Select row.Cells("dgiResult").Value)
         Assert.Equal({False, False, False}, From row As DataGridViewRow In form.dgFile.Rows Select row.Cells("dgiFunction").Value)
@@ -80,7 +72,7 @@ Public Class BatchTests
 
         Assert.Equal({Color.White, Color.Red, Color.Red}, From i In {1, 3, 4} Select form.dgColor.Rows(i + 2).DefaultCellStyle.BackColor)
         Assert.Equal({"注意"}, answered)
-        Assert.Equal({"1", "3", "4"}, Lines(a))
+        Assert.Equal({"1", "3", "4"}, File.ReadAllLines(a))
         Assert.Equal(True, form.dgFile.Item("dgiFunction", 0).Value)
     End Sub
 
@@ -94,7 +86,7 @@ Public Class BatchTests
 
         Assert.Equal("×", form.dgFile.Item("dgiResult", 0).Value)
         Assert.Equal({"中断", "エラー内容"}, answered)
-        Assert.Equal({"1"}, Lines(b))
+        Assert.Equal({"1"}, File.ReadAllLines(b))
         Assert.Equal(True, form.dgFile.Item("dgiFunction", 1).Value)
     End Sub
 End Class

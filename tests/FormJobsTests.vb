@@ -58,8 +58,8 @@ Public Class FormJobsTests
 
     <Fact>
     Public Sub SaveWritesOneShiftJisLinePerRow()
-        form.dgColor.Item("dgiNewNumber", 0).Value = "3"
-        form.dgColor.Item("dgiNewNumber", 256).Value = "BYCELL"
+        SetNewColor(0, "3")
+        SetNewColor(256, "BYCELL")
         form.sfdSetting.InitialDirectory = dir
         form.tsiSaveSetting.PerformClick()
 
@@ -71,7 +71,7 @@ Public Class FormJobsTests
 
     <Fact>
     Public Sub LoadFillsRowsInOrderAndLeavesTheRestOfTheGrid()
-        form.dgColor.Item("dgiNewNumber", 3).Value = "9"
+        SetNewColor(3, "9")
         File.WriteAllLines(Path.Combine(dir, "short.set"), {"BYCELL", "", "12"}, Text.Encoding.GetEncoding("Shift_JIS"))
         form.ofdSetting.InitialDirectory = dir
         form.ofdSetting.FileName = "short.set"

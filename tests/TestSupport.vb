@@ -35,6 +35,10 @@ Public MustInherit Class FormTestBase
         GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, New Object() {e})
     End Sub
 
+    Protected Sub SetNewColor(ByVal row As Integer, ByVal value As String)
+        form.dgColor.Item("dgiNewNumber", row).Value = value
+    End Sub
+
     Protected Function NewColor(ByVal row As Integer) As Object
         Return form.dgColor.Item("dgiNewNumber", row).Value
     End Function
