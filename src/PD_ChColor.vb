@@ -251,8 +251,8 @@ Public Class PD_ChColor
                 MSApp.OpenDesignFile(impDgvRow.Cells("dgiFilePath").Value.ToString, False, MicroStationDGN.MsdV7Action.msdV7ActionAskUser)
 
                 ' Mappings run in grid order on the same model. An element recolored by an earlier
-                ' row can match a later row. For example, 1→2 then 2→3 turns color-1 elements into
-                ' 3.
+                ' row is skipped by later rows, so 1→2 and 2→1 swap the two colors.
+                Dim ipDone As New HashSet(Of Long)
                 For Each impRow As DataGridViewRow In dgColor.Rows
                     If impRow.Cells("dgiNewNumber").Value Is Nothing OrElse impRow.Cells("dgiNewNumber").Value.ToString = "" Then
                         Continue For
@@ -287,6 +287,7 @@ Public Class PD_ChColor
                     ipElement = MSApp.ActiveModelReference.Scan(ipElementSearchCriterea)
 
                     Do While ipElement.MoveNext
+                        If Not ipDone.Add(ipElement.Current.ID) Then Continue Do
                         ' The new color is kept only after Rewrite.
                         ipElement.Current.Color = ipNewColor
                         ipElement.Current.Rewrite()
@@ -305,6 +306,9 @@ Public Class PD_ChColor
                 impDgvRow.Cells("dgiResult").Value = "×"
                 ' This stops the whole batch, not only this file. Later files keep their check, so
                 ' a rerun starts with them.
+                MSApp.Quit()
+                ssiMessage.Text = "レディ"
+                ssiProgress.Visible = False
                 Exit Sub
             End Try
         Next

@@ -151,6 +151,13 @@ Public Class Element
 
     Public Property Color As Integer
 
+    ''' <summary>The element's place in its model, the same in every scan.</summary>
+    Public ReadOnly Property ID As Long
+        Get
+            Return index
+        End Get
+    End Property
+
     Friend Sub New(ByVal model As ModelReference, ByVal index As Integer)
         Me.model = model
         Me.index = index

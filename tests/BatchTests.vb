@@ -12,12 +12,12 @@ Public Class BatchTests
         form.dgFile.Item("dgiFunction", 2).Value = False
         SetNewColor(0, "7")
         SetNewColor(1 + 2, "2")
-        SetNewColor(2 + 2, "3")
+        SetNewColor(2 + 2, "1")
         SetNewColor(5 + 2, "bylevel")
         form.btnExecute.PerformClick()
 
-        Assert.Equal({"3", "3", byLevel, "7", "9"}, File.ReadAllLines(a))
-        Assert.Equal({"3"}, File.ReadAllLines(b))
+        Assert.Equal({"2", "1", byLevel, "7", "9"}, File.ReadAllLines(a))
+        Assert.Equal({"1"}, File.ReadAllLines(b))
         Assert.Equal({"1"}, File.ReadAllLines(c))
         Assert.Equal("BYLEVEL", NewColor(5 + 2))
         Assert.Equal({"○", "○", Nothing}, From row As DataGridViewRow In form.dgFile.Rows Select row.Cells("dgiResult").Value)
