@@ -70,7 +70,7 @@ Public Class PD_ChColor
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub dgLevel_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles dgFile.DragDrop
+    Private Sub dgFile_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles dgFile.DragDrop
         Dim ibCnt As Integer = 0
         Dim baFileName() As String
         Dim sw As New System.Diagnostics.Stopwatch
@@ -98,7 +98,7 @@ Public Class PD_ChColor
         ssiMessage.Text = "ファイルを追加しました"
     End Sub
 
-    Private Sub dgLevel_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles dgFile.DragEnter
+    Private Sub dgFile_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles dgFile.DragEnter
         'マウスカーソルの形をドラッグアンドドロップ用にする
         e.Effect = DragDropEffects.Move
     End Sub
