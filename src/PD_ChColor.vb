@@ -73,9 +73,6 @@ Public Class PD_ChColor
     Private Sub dgFile_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles dgFile.DragDrop
         Dim ibCnt As Integer = 0
         Dim baFileName() As String
-        Dim sw As New System.Diagnostics.Stopwatch
-
-        sw.Start()
 
         baFileName = CType(e.Data.GetData(DataFormats.FileDrop), String())
         ' Dropped files are listed in name order, not in the order they were dragged.
@@ -94,7 +91,6 @@ Public Class PD_ChColor
             dgFile.Item("dgiFilePath", dgFile.RowCount - 1).Value = baFileName(ibCnt)
             dgFile.Item("dgiFunction", dgFile.RowCount - 1).Value = True
         Next
-        sw.Stop()
         ssiMessage.Text = "ファイルを追加しました"
     End Sub
 
