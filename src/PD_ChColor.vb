@@ -212,7 +212,7 @@ Public Class PD_ChColor
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub ChangeColor()
-        Dim ipElementSearchCriterea As New MicroStationDGN.ElementScanCriteria
+        Dim ipElementScanCriteria As New MicroStationDGN.ElementScanCriteria
         Dim ibCnt As Integer
         Dim ipOldColor As Integer
         Dim ipNewColor As Integer
@@ -278,9 +278,9 @@ Public Class PD_ChColor
 
                     ' One criteria object is shared by every row and file. It is reset before the
                     ' single old color is included, so earlier colors are not scanned again.
-                    ipElementSearchCriterea.ExcludeAllColors()
-                    ipElementSearchCriterea.IncludeColor(ipOldColor)
-                    ipElement = MSApp.ActiveModelReference.Scan(ipElementSearchCriterea)
+                    ipElementScanCriteria.ExcludeAllColors()
+                    ipElementScanCriteria.IncludeColor(ipOldColor)
+                    ipElement = MSApp.ActiveModelReference.Scan(ipElementScanCriteria)
 
                     Do While ipElement.MoveNext
                         If Not ipDone.Add(ipElement.Current.ID) Then Continue Do
