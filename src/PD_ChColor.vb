@@ -116,8 +116,8 @@ Public Class PD_ChColor
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
-        For Each implDataGridViewRow As DataGridViewRow In dgColor.SelectedRows
-            implDataGridViewRow.Cells("dgiNewNumber").Value = cboNewNumberMulti.Text
+        For Each impRow As DataGridViewRow In dgColor.SelectedRows
+            impRow.Cells("dgiNewNumber").Value = cboNewNumberMulti.Text
         Next
     End Sub
 
@@ -367,14 +367,14 @@ Public Class PD_ChColor
 
     Private Sub ReadSetting(ByVal fileName As String)
         Dim ibCnt As Integer = 0
-        Dim baData As String = String.Empty
+        Dim strData As String = String.Empty
 
         Using sr As New StreamReader(fileName, System.Text.Encoding.GetEncoding("Shift_JIS"))
             While sr.Peek >= 0
-                baData = sr.ReadLine
+                strData = sr.ReadLine
                 ' Line n fills row n: first the BYLEVEL row, then the BYCELL row, then colors 0
                 ' upward. A shorter file leaves the rows after it unchanged.
-                dgColor.Item("dgiNewNumber", ibCnt).Value = baData
+                dgColor.Item("dgiNewNumber", ibCnt).Value = strData
                 ibCnt += 1
             End While
         End Using
